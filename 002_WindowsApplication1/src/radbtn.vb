@@ -66,7 +66,7 @@ Public Class radbtn
         Dim pen1 As Pen = New Pen(Brushes.Black, 1)
         Dim g As Graphics = Graphics.FromImage(sp)
         ' The image files must be in the startup folder, joined to pas.
-        Dim img As Image = Image.FromFile(Application.StartupPath & pas) '実行するアプリ場所を検索
+        Dim img As Image = Image.FromFile(Application.StartupPath & pas.Replace("\"c, IO.Path.DirectorySeparatorChar)) '実行するアプリ場所を検索
 
         ' With sze 20 the image is 13 by 13 at (3,3), inside the inner circle, so sze must exceed
         ' 7.
