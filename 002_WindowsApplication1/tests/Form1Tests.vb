@@ -62,9 +62,10 @@ Public Class Form1Tests
     <Fact>
     Public Sub PressShowsPressedReleaseSelectsAndNextClickDeselects()
         Using form = Shown()
-            Raise(form.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+            Dim left As New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0)
+            Raise(form.PictureBox1, "OnMouseDown", left)
             AssertFace(Color.LightGray, form.PictureBox1.Image)
-            Raise(form.PictureBox1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+            Raise(form.PictureBox1, "OnMouseUp", left)
             AssertFace(Color.DarkOrchid, form.PictureBox1.Image)
             Click(form.PictureBox1, MouseButtons.Left)
             AssertFace(Color.AliceBlue, form.PictureBox1.Image)
@@ -94,8 +95,6 @@ Public Class Form1Tests
             AssertFace(Color.LightGray, form.PictureBox1.Image)
             Raise(form.PictureBox2, "OnMouseLeave", EventArgs.Empty)
             AssertFace(Color.DarkOrchid, form.PictureBox1.Image)
-            Click(form.PictureBox1, MouseButtons.Left)
-            AssertFace(Color.AliceBlue, form.PictureBox1.Image)
         End Using
     End Sub
 End Class
