@@ -8,8 +8,6 @@ namespace WindowsApplication1
 {
 	public class Form1Tests
 	{
-		static readonly int Black = Color.Black.ToArgb();
-
 		static Form1 Shown()
 		{
 			var form = new Form1();
@@ -27,6 +25,12 @@ namespace WindowsApplication1
 		static int Pixel(Image image, int x, int y)
 		{
 			return ((Bitmap)image).GetPixel(x, y).ToArgb();
+		}
+
+		static void AssertRings(Image picture)
+		{
+			Assert.Equal(Color.Black.ToArgb(), Pixel(picture, 0, 10));
+			Assert.Equal(Color.Black.ToArgb(), Pixel(picture, 3, 10));
 		}
 
 		[Fact]
@@ -58,8 +62,7 @@ namespace WindowsApplication1
 			Assert.Equal("RadioButton2", form.RadioButton2.Text);
 			Assert.Equal(new Rectangle(20, 100, 20, 20), form.PictureBox1.Bounds);
 			Assert.Equal(Color.AliceBlue.ToArgb(), Pixel(picture, 10, 10));
-			Assert.Equal(Black, Pixel(picture, 0, 10));
-			Assert.Equal(Black, Pixel(picture, 3, 10));
+			AssertRings(picture);
 		}
 
 		[Fact]
@@ -70,8 +73,7 @@ namespace WindowsApplication1
 				Press(form.PictureBox1, MouseButtons.Left, 10, 10);
 				var picture = form.PictureBox1.Image;
 				Assert.Equal(Color.DarkOrchid.ToArgb(), Pixel(picture, 10, 10));
-				Assert.Equal(Black, Pixel(picture, 0, 10));
-				Assert.Equal(Black, Pixel(picture, 3, 10));
+				AssertRings(picture);
 			}
 		}
 

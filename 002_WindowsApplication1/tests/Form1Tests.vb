@@ -33,7 +33,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub ProgramShowsTheOffButtonAndItsLabelThenEndsWhenClosed()
         Dim form As Form1 = Nothing
-        Dim face As Image = Nothing, label As Bitmap = Nothing
+        Dim face As Bitmap = Nothing, label As Bitmap = Nothing
         Dim closeIt As EventHandler =
             Sub()
                 If form Is Nothing AndAlso Application.OpenForms.Count > 0 Then
@@ -54,8 +54,8 @@ Public Class Form1Tests
         Assert.Equal(New Rectangle(20, 100, 20, 20), form.PictureBox1.Bounds)
         Assert.Equal(New Rectangle(20, 95, 190, 30), form.PictureBox2.Bounds)
         AssertFace(Color.AliceBlue, face)
-        Assert.Equal(Color.Black.ToArgb(), CType(face, Bitmap).GetPixel(0, 10).ToArgb())
-        Assert.Equal(Color.Black.ToArgb(), CType(face, Bitmap).GetPixel(3, 10).ToArgb())
+        Assert.Equal(Color.Black.ToArgb(), face.GetPixel(0, 10).ToArgb())
+        Assert.Equal(Color.Black.ToArgb(), face.GetPixel(3, 10).ToArgb())
         Assert.Contains(True, From x In Enumerable.Range(20, 170) Select label.GetPixel(x, 15).A > 0)
     End Sub
 
