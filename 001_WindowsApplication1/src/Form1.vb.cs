@@ -32,6 +32,7 @@ namespace WindowsApplication1
 			var c = space.GetPixel(e.X, e.Y);
 			if (e.Button == System.Windows.Forms.MouseButtons.Left && (Math.Pow(e.X - 10, 2) + Math.Pow(e.Y - 10, 2)) < Math.Pow(10, 2))
 			{
+				var old = space;
 				space = new System.Drawing.Bitmap(this.PictureBox1.Width, this.PictureBox1.Height);
 				System.Drawing.Graphics g = System.Drawing.Graphics.FromImage(space);
 				g.FillEllipse(System.Drawing.Brushes.DarkOrchid, 3, 3, 13, 13);
@@ -39,6 +40,7 @@ namespace WindowsApplication1
 				g.DrawEllipse(pn, 3, 3, 13, 13);
 				g.Dispose();
 				PictureBox1.Image = space;
+				old.Dispose();
 			}
 		}
 

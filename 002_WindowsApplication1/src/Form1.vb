@@ -20,6 +20,7 @@ Public Class Form1
         PictureBox1.Location = New Point(pictx1, picty1)
         PictureBox2.Location = New Point(pictx2, picty2)
         'キャンバスの設定
+        Dim old1 As Bitmap = space1, old2 As Bitmap = space2
         space1 = New Bitmap(Me.PictureBox1.Width, Me.PictureBox1.Height)
         space2 = New Bitmap(Me.PictureBox2.Width, Me.PictureBox2.Height)
         'Formにラジオボタンの表示
@@ -27,6 +28,8 @@ Public Class Form1
         maderad.strprint(space2)
         PictureBox1.Image = space1
         PictureBox2.Image = space2
+        If old1 IsNot Nothing Then old1.Dispose()
+        If old2 IsNot Nothing Then old2.Dispose()
     End Sub
 
 

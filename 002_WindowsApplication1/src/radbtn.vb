@@ -38,6 +38,7 @@ Public Class radbtn
         ' Leading spaces push the text clear of the circle drawn over this box's left edge.
         graph.DrawString("   " & _str, fon, Brushes.Black, 0, 0)
         graph.Dispose()
+        fon.Dispose()
     End Sub
 
     Public Sub fast(ByVal sp1 As Bitmap)  'ラジオボタンOFFの表示
@@ -75,6 +76,8 @@ Public Class radbtn
         g.DrawEllipse(pen1, 3, 3, _sze - 7, _sze - 7)
 
         g.Dispose()
+        img.Dispose()
+        pen1.Dispose()
 
     End Sub
 End Class
