@@ -20,7 +20,7 @@ namespace WindowsApplication1
 		private System.Windows.Forms.RadioButton _RadioButton2;
 		public Form1()
 		{
-			Shown += new System.EventHandler(Form1_Load);
+			Shown += new System.EventHandler(Form1_Shown);
 			this.pn = new System.Drawing.Pen(System.Drawing.Brushes.Black, 1f);
 			InitializeComponent();
 		}

@@ -14,7 +14,7 @@ namespace WindowsApplication1
 		const int picty = 100;
 		const int sze = 20;
 		System.Drawing.Pen pn;
-		private void Form1_Load(Object sender, System.EventArgs e)
+		private void Form1_Shown(Object sender, System.EventArgs e)
 		{
 			this.PictureBox1.Size = new System.Drawing.Size(20, 20);
 			this.PictureBox1.Location = new System.Drawing.Point(20, picty);
