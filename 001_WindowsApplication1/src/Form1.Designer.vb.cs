@@ -62,7 +62,7 @@ namespace WindowsApplication1
 			//RadioButton1
 			//
 			this.RadioButton1.AutoSize = true;
-			this.RadioButton1.Font = new System.Drawing.Font("MS UI Gothic", 18f, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, Conversions.ToByte("128"));
+			this.RadioButton1.Font = new System.Drawing.Font("MS UI Gothic", 18f, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, (byte)128);
 			this.RadioButton1.Location = new System.Drawing.Point(29, 53);
 			this.RadioButton1.Name = "RadioButton1";
 			this.RadioButton1.Size = new System.Drawing.Size(174, 28);
@@ -74,7 +74,7 @@ namespace WindowsApplication1
 			//RadioButton2
 			//
 			this.RadioButton2.AutoSize = true;
-			this.RadioButton2.Font = new System.Drawing.Font("MS UI Gothic", 18f, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, Conversions.ToByte("128"));
+			this.RadioButton2.Font = new System.Drawing.Font("MS UI Gothic", 18f, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, (byte)128);
 			this.RadioButton2.Location = new System.Drawing.Point(29, 19);
 			this.RadioButton2.Name = "RadioButton2";
 			this.RadioButton2.Size = new System.Drawing.Size(174, 28);
