@@ -57,9 +57,9 @@ Public Class radbtn
     Private Sub gfile(ByVal sp As Bitmap, ByVal pas As String)
         ' Only the off and on images change bool; the pressed image rad2 leaves it unchanged.
         If pas = "\rad1.jpg" Then  'ラジオボタンがクリックされているかいないか調べる
-            _bool = CBool(False)
+            _bool = False
         ElseIf pas = "\rad3.jpg" Then
-            _bool = CBool(True)
+            _bool = True
         End If
 
 
