@@ -46,13 +46,13 @@ Public Class Form1
 
         'ラジオボタンのONの設定
 
-        If (maderad.bool = False) Then
+        If (maderad.checked = False) Then
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 maderad.mousup(space1, e.X, e.Y)
                 PictureBox1.Image = space1
             End If
-        ElseIf (maderad.bool = True) Then
-            ' Clicking while selected redraws from scratch, which also sets bool back to False.
+        ElseIf (maderad.checked = True) Then
+            ' Clicking while selected redraws from scratch, which also sets checked back to False.
             Call sikiyou()
         End If
 
@@ -72,14 +72,14 @@ Public Class Form1
 
         '上記を一旦持ち上げたあと
 
-        If (maderad.bool = False) Then
+        If (maderad.checked = False) Then
 
             Call sikiyou()
 
-        ElseIf (maderad.bool = True) Then
+        ElseIf (maderad.checked = True) Then
 
-            ' Reset first, because it replaces space1 and clears bool; mousup then draws the
-            ' selected look and sets bool True again.
+            ' Reset first, because it replaces space1 and clears checked; mousup then draws the
+            ' selected look and sets checked True again.
             Call sikiyou()
             maderad.mousup(space1, 8, 8)
         End If

@@ -5,7 +5,7 @@ Public Class radbtn
     Private _fastrad As Bitmap  '初期ラジオボタン描画用キャンバス
     Private _sze As Integer
     Private _str As String
-    Private _bool As Boolean
+    Private _checked As Boolean
 
     Public Property sze() As Integer  '大きさの受け渡し
         Set(value As Integer)
@@ -26,9 +26,9 @@ Public Class radbtn
     End Property
 
 
-    Public ReadOnly Property bool() As Boolean  'ラジオボタンが押されたか調べる
+    Public ReadOnly Property checked() As Boolean  'ラジオボタンが押されたか調べる
         Get
-            bool = _bool
+            checked = _checked
         End Get
     End Property
 
@@ -55,11 +55,11 @@ Public Class radbtn
     End Sub
 
     Private Sub gfile(ByVal sp As Bitmap, ByVal pas As String)
-        ' Only the off and on images change bool; the pressed image rad2 leaves it unchanged.
+        ' Only the off and on images change checked; the pressed image rad2 leaves it unchanged.
         If pas = "\rad1.jpg" Then  'ラジオボタンがクリックされているかいないか調べる
-            _bool = False
+            _checked = False
         ElseIf pas = "\rad3.jpg" Then
-            _bool = True
+            _checked = True
         End If
 
 
