@@ -24,7 +24,7 @@ Public Class Form1
         space1 = New Bitmap(Me.PictureBox1.Width, Me.PictureBox1.Height)
         space2 = New Bitmap(Me.PictureBox2.Width, Me.PictureBox2.Height)
         'Formにラジオボタンの表示
-        maderad.fast(space1)
+        maderad.first(space1)
         maderad.strprint(space2)
         PictureBox1.Image = space1
         PictureBox2.Image = space2

@@ -2,7 +2,7 @@ Public Class radbtn
 
     Private Const pointx = 0  '描画の表示位置
     Private Const pointy = 0  '描画の表示位置
-    Private _fastrad As Bitmap  '初期ラジオボタン描画用キャンバス
+    Private _firstrad As Bitmap  '初期ラジオボタン描画用キャンバス
     Private _sze As Integer
     Private _str As String
     Private _checked As Boolean
@@ -41,7 +41,7 @@ Public Class radbtn
         fon.Dispose()
     End Sub
 
-    Public Sub fast(ByVal sp1 As Bitmap)  'ラジオボタンOFFの表示
+    Public Sub first(ByVal sp1 As Bitmap)  'ラジオボタンOFFの表示
         gfile(sp1, "\rad1.jpg")
     End Sub
 
