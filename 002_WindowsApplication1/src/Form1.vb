@@ -10,7 +10,7 @@ Public Class Form1
     Private Const szey = 30
     Private Const cntrlnme As String = "RadioButton3"
     Private maderad As New radbtn
-    Private Sub sikiyou() Handles Me.Shown
+    Private Sub setup() Handles Me.Shown
         '当ラジオボタンの大きさやの設定
         maderad.sze = sz
         maderad.str = cntrlnme
@@ -53,7 +53,7 @@ Public Class Form1
             End If
         ElseIf (maderad.checked = True) Then
             ' Clicking while selected redraws from scratch, which also sets checked back to False.
-            Call sikiyou()
+            Call setup()
         End If
 
     End Sub
@@ -74,13 +74,13 @@ Public Class Form1
 
         If (maderad.checked = False) Then
 
-            Call sikiyou()
+            Call setup()
 
         ElseIf (maderad.checked = True) Then
 
             ' Reset first, because it replaces space1 and clears checked; mousup then draws the
             ' selected look and sets checked True again.
-            Call sikiyou()
+            Call setup()
             maderad.mousup(space1, 8, 8)
         End If
 
